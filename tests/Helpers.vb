@@ -50,8 +50,8 @@ Friend Module Helpers
         Return CType(form.Controls("listView1"), ListView).Items
     End Function
 
-    ' Runs the action and answers each dialog it opens, the last opened first: a message box is read and closed with its
-    ' first button; the save dialog gets fileName typed in and its Save button clicked.
+    ' Runs the action and answers each dialog it opens, the last opened first: a message box is read
+    ' and closed with its first button; the save dialog gets fileName typed in and its Save button clicked.
     Friend Function Answering(ByVal action As Action, Optional ByVal fileName As String = Nothing) As List(Of String)
         Dim messages As New List(Of String)
         Dim answerer As New Timer With {.Interval = 100}

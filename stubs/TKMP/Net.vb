@@ -82,11 +82,10 @@ Namespace Net
     End Class
 
     Public Class AuthLogin
-        Friend ReadOnly Id, Password As String
+        Inherits BasicPopLogon
 
         Public Sub New(ByVal id As String, ByVal password As String)
-            Me.Id = id
-            Me.Password = password
+            MyBase.New(id, password)
         End Sub
     End Class
 
