@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Builds and starts MailHenshin2 (bash run.sh), or builds it and runs its tests (bash run.sh test), under Mono,
 # beside the stand-in mail servers of stubs/mailservers.sh. Installs what is missing from Debian's packages
-# and, where no display is set, starts Xvfb on :99.
+# and, where no display is set, starts Xvfb on the first free display for as long as it runs.
 set -e
 cd "$(dirname "$0")"
 missing=""
@@ -10,12 +10,14 @@ if [ -n "$missing" ]; then
   apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq --no-install-recommends $missing > /dev/null
 fi
 if [ -z "$DISPLAY" ]; then
-  export DISPLAY=:99
-  [ -e /tmp/.X11-unix/X99 ] || { setsid Xvfb :99 -screen 0 1024x768x24 > /dev/null 2>&1 < /dev/null & sleep 2; }
+  # Xvfb writes the number of the display it took once it is ready; a display left behind is passed over
+  exec 3< <(exec Xvfb -displayfd 1 -screen 0 1024x768x24 2> /dev/null < /dev/null)
+  xvfb=$!; trap 'kill $xvfb' EXIT
+  read -r n <&3; export DISPLAY=:$n; echo "Xvfb on DISPLAY=:$n"
 fi
 bash stubs/mailservers.sh
 if [ "$1" = test ]; then
-  exec dotnet test tests
+  dotnet test tests; exit
 fi
 dotnet build src -nologo -v q
-exec mono src/bin/Debug/net48/MailHenshin2.exe
+mono src/bin/Debug/net48/MailHenshin2.exe

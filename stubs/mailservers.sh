@@ -14,14 +14,11 @@ if ! command -v mpopd > /dev/null || ! command -v msmtpd > /dev/null; then
   apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mpop msmtp-mta > /dev/null
 fi
 mkdir -p "$MAILDIR/new" "$MAILDIR/cur" "$MAILDIR/tmp" "$OUTBOX"
-kill $(cat "$base"/*.pid 2> /dev/null) 2> /dev/null || true
-rm -f "$base"/*.pid
+pkill -x mpopd || true; pkill -x msmtpd || true
 sleep 0.3
 setsid mpopd --interface=127.0.0.1 --port=11110 --auth=popuser,'echo poppass' --maildir="$MAILDIR" < /dev/null > /dev/null 2>&1 &
-echo $! > "$base/mpopd.pid"
 setsid msmtpd --interface=127.0.0.1 --port=2525 --auth=smtpuser,'echo smtppass' \
   --command="bash $(cd "$(dirname "$0")" && pwd)/mailservers.sh deliver" < /dev/null > /dev/null 2>&1 &
-echo $! > "$base/msmtpd.pid"
 sleep 0.5
 cat <<END
 POP3: server 127.0.0.1, port 11110, ID popuser, password poppass, mailbox $MAILDIR (drop mail into $MAILDIR/new)
