@@ -5,11 +5,12 @@
 Friend Module Helpers
     Friend ReadOnly MailBase As String = If(Environment.GetEnvironmentVariable("MAILHENSHIN2_MAIL"), "/tmp/mailhenshin2")
     Friend ReadOnly MailNew As String = Path.Combine(MailBase, "maildir", "new")
+    Friend ReadOnly MailCur As String = Path.Combine(MailBase, "maildir", "cur")
     Friend ReadOnly Outbox As String = Path.Combine(MailBase, "outbox")
 
     ' Empties the mailbox and the outbox, then drops the given messages into the mailbox.
     Friend Sub ResetMail(ByVal ParamArray messages As String())
-        For Each dir As String In {MailNew, Path.Combine(MailBase, "maildir", "cur"), Outbox}
+        For Each dir As String In {MailNew, MailCur, Outbox}
             For Each f As String In Directory.GetFiles(dir)
                 File.Delete(f)
             Next

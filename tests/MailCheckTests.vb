@@ -48,7 +48,7 @@ hi
         Assert.Equal(String.Format("dGFyb0BleGFtcGxlLmpw dGFyb0BleGFtcGxlLmpw {0} {0} {1} {1} zOSkpLnnpO+kuw== zOSkpLnnpO+kuw== [%X%]", d, t), sent(0).TextBody.TrimEnd())
         Assert.StartsWith(Base64("hanako@example.com"), sent(1).TextBody)
         Assert.Empty(Directory.GetFiles(MailNew))
-        Assert.Empty(Directory.GetFiles(Path.Combine(MailBase, "maildir", "cur")))
+        Assert.Empty(Directory.GetFiles(MailCur))
         form.Dispose()
     End Sub
 
