@@ -53,6 +53,7 @@ Public Class 回信
         Dim PortNum As Integer = Val(POPport.Text)
         '■ POPクライアントオブジェクトを作成
         Dim pop3 As New PopClient(logon, POPserver.Text, PortNum)
+        Dim dt As TKMP.Net.MailData() = {}
         Try
             '■ POP3サーバに接続。成功すればメールデータの取得処理に移る
             If pop3.Connect() Then
@@ -61,6 +62,7 @@ Public Class 回信
                     '■ 接続中の場合、通信内容は暗号化されています
                     Me.txtStatus.Text += " (通信は暗号化されています)"
                 End If
+                dt = pop3.MailDatas
             Else
                 Me.txtStatus.Text = "接続失敗"
             End If
@@ -68,14 +70,12 @@ Public Class 回信
             Me.txtStatus.Text = "ＰＯＰ３接続に失敗しました。"
         End Try
 
-        Dim dt As TKMP.Net.MailData()
-        dt = pop3.MailDatas
         Dim ii As Integer
 
-        Try
-            ' Any exception ends the whole loop, so the remaining messages are not handled on this
-            ' tick.
-            For ii = 0 To dt.Length - 1
+        ' An exception ends only its own message, which is kept on the server; the remaining
+        ' messages are still handled on this tick.
+        For ii = 0 To dt.Length - 1
+            Try
                 Me.txtStatus.Text = "受信数  " & (ii + 1).ToString & " / " & dt.Length.ToString
                 Dim Dt1 As TKMP.Net.MailData
                 Dt1 = dt(ii)
@@ -103,13 +103,11 @@ Public Class 回信
                     Next
                     mx = rtstr
                 End If
-                SendM(dx, tx, sb, mx)
-                ' SendM catches all of its own exceptions, so the message is deleted even when the
-                ' reply could not be sent.
-                Dt1.DeleteAnsync()
-            Next
-        Catch ex As Exception
-        End Try
+                ' The message is deleted only when its reply has been sent.
+                If SendM(dx, tx, sb, mx) Then Dt1.DeleteAnsync()
+            Catch ex As Exception
+            End Try
+        Next
 
         '■ 最後にQUITコマンドを発行してPOP3サーバとの接続を解除
         Try
@@ -118,7 +116,7 @@ Public Class 回信
         End Try
         Me.txtStatus.Text = ""
     End Sub
-    Private Sub SendM(ByVal dt As String, ByVal tm As String, ByVal sb As String, ByVal ma As String)
+    Private Function SendM(ByVal dt As String, ByVal tm As String, ByVal sb As String, ByVal ma As String) As Boolean
         Try
             Dim SMTPserver2 As String = SMTPserver.Text
             Dim SMTPport2 As Integer = Val(SMTPport.Text)
@@ -166,13 +164,14 @@ Public Class 回信
             mailW.Headers.Add("X-Mailer", "TKMP Version 2.0.0")
             Dim ath As AuthLogin = New AuthLogin(SMTPid2, SMTPpw2)
             Dim smtp As SmtpClient = New SmtpClient(SMTPserver2, SMTPport2, ath)
-            ' On failure the message gets no reply, but the caller still deletes it.
+            ' On failure the message gets no reply and SendM returns False, so the caller keeps it.
             If smtp.Connect() = False Then
                 Me.txtStatus.Text = "ＳＭＴＰ接続に失敗しました。"
-                Exit Sub
+                Exit Function
             End If
             Try
                 smtp.SendMail(mailW)
+                SendM = True
             Catch ex As Exception
 
             End Try
@@ -184,7 +183,7 @@ Public Class 回信
         Catch ex As Exception
 
         End Try
-    End Sub
+    End Function
 
     Private Sub 着歴保存_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 着歴保存.Click
         Dim t1 As String = ""

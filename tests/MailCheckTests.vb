@@ -53,15 +53,30 @@ hi
     End Sub
 
     <Fact>
+    Public Sub AMailThatCannotBeAnsweredIsKeptAndTheOthersAreStillAnswered()
+        ' The first mail has no From; the reply to the second is refused when it is sent.
+        ResetMail("Subject: no sender
+
+x
+", Hanako.Replace("hanako@example.com", "jiro@"), Hanako)
+        Dim form As 回信 = FilledForm()
+        Tick(form)
+        Assert.Equal(3, Rows(form).Count)
+        Assert.Equal("hanako@example.com", Replies().Single().Headers("X-Envelope-To"))
+        Assert.Equal(2, Directory.GetFiles(MailNew).Length + Directory.GetFiles(MailCur).Length)
+        form.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswords()
-        ' A wrong SMTP password sends nothing, yet the mail is listed and deleted.
+        ' A wrong SMTP password sends nothing; the mail is listed and kept for a later check.
         ResetMail(Hanako)
         Dim form As 回信 = FilledForm()
         form.SMTPpw.Text = "wrong"
         Tick(form)
         Assert.Equal(1, Rows(form).Count)
         Assert.Empty(Directory.GetFiles(Outbox))
-        Assert.Empty(Directory.GetFiles(MailNew))
+        Assert.Equal(1, Directory.GetFiles(MailNew).Length + Directory.GetFiles(MailCur).Length)
 
         ' A wrong POP3 password leaves the mailbox and the list as they were.
         ResetMail(Hanako)

@@ -38,7 +38,6 @@ Namespace Net
 
         Public ReadOnly Property MailDatas() As MailData()
             Get
-                If Not Client.IsAuthenticated Then Return New MailData() {}
                 Return Enumerable.Range(0, Client.Count).Select(Function(i) New MailData(Client, i)).ToArray()
             End Get
         End Property
