@@ -4,7 +4,7 @@ Imports TKMP.Reader
 Imports TKMP.Writer
 
 Public Class 回信
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub 回信_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         listView1.Items.Clear()
     End Sub
 
