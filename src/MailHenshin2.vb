@@ -216,13 +216,13 @@ Public Class 回信
     Public Class MailItem
         Inherits ListViewItem
 
-        Public MailData2 As MailData
+        Public MailData As MailData
 
-        Public Sub New(ByVal MailData3 As MailData)
-            Me.MailData2 = MailData3
+        Public Sub New(ByVal data As MailData)
+            Me.MailData = data
             ' If the header cannot be read, the row stays empty but is still added to the list.
-            If Me.MailData2.ReadHeader() = False Then Exit Sub
-            Dim msr As MailReader = New MailReader(Me.MailData2.HeaderStream, False)
+            If Me.MailData.ReadHeader() = False Then Exit Sub
+            Dim msr As MailReader = New MailReader(Me.MailData.HeaderStream, False)
             ' Columns are date, From and Subject, in the same order as the saved CSV.
             Me.Text = (New TKMP.Reader.Header.DateTime(msr).Value.ToString("yyyy/MM/dd HH:mm:ss"))
             Me.SubItems.Add(msr.HeaderCollection("From"))
