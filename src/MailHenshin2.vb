@@ -53,7 +53,7 @@ Public Class 回信
         Dim PortNum As Integer = Val(POPport.Text)
         '■ POPクライアントオブジェクトを作成
         Dim pop3 As New PopClient(logon, POPserver.Text, PortNum)
-        Dim dt As TKMP.Net.MailData() = {}
+        Dim mails As TKMP.Net.MailData() = {}
         Try
             '■ POP3サーバに接続。成功すればメールデータの取得処理に移る
             If pop3.Connect() Then
@@ -62,7 +62,7 @@ Public Class 回信
                     '■ 接続中の場合、通信内容は暗号化されています
                     Me.txtStatus.Text += " (通信は暗号化されています)"
                 End If
-                dt = pop3.MailDatas
+                mails = pop3.MailDatas
             Else
                 Me.txtStatus.Text = "接続失敗"
             End If
@@ -74,13 +74,13 @@ Public Class 回信
 
         ' An exception ends only its own message, which is kept on the server; the remaining
         ' messages are still handled on this tick.
-        For ii = 0 To dt.Length - 1
+        For ii = 0 To mails.Length - 1
             Try
-                Me.txtStatus.Text = "受信数  " & (ii + 1).ToString & " / " & dt.Length.ToString
-                Dim Dt1 As TKMP.Net.MailData
-                Dt1 = dt(ii)
-                Me.listView1.Items.Add(New MailItem(Dt1))
-                Dim msr As MailReader = New MailReader(Dt1.HeaderStream, False)
+                Me.txtStatus.Text = "受信数  " & (ii + 1).ToString & " / " & mails.Length.ToString
+                Dim mail As TKMP.Net.MailData
+                mail = mails(ii)
+                Me.listView1.Items.Add(New MailItem(mail))
+                Dim msr As MailReader = New MailReader(mail.HeaderStream, False)
                 Dim dtm As DateTime = New TKMP.Reader.Header.DateTime(msr).Value
                 Dim dx As String = dtm.ToString("yyyy/MM/dd")
                 Dim tx As String = dtm.ToString("HH:mm:ss")
@@ -104,7 +104,7 @@ Public Class 回信
                     mx = rtstr
                 End If
                 ' The message is deleted only when its reply has been sent.
-                If SendM(dx, tx, sb, mx) Then Dt1.DeleteAnsync()
+                If SendM(dx, tx, sb, mx) Then mail.DeleteAnsync()
             Catch ex As Exception
             End Try
         Next
