@@ -118,11 +118,7 @@ Public Class 回信
     End Sub
     Private Function SendM(ByVal dt As String, ByVal tm As String, ByVal sb As String, ByVal ma As String) As Boolean
         Try
-            Dim SMTPserver2 As String = SMTPserver.Text
-            Dim SMTPport2 As Integer = Val(SMTPport.Text)
             Dim fromAddress As String = SMTPfrom.Text
-            Dim SMTPid2 As String = SMTPid.Text
-            Dim SMTPpw2 As String = SMTPpw.Text
             ' Null header values become "" so that GetBytes and Replace always receive a string.
             If dt Is Nothing Then dt = ""
             If tm Is Nothing Then tm = ""
@@ -162,8 +158,8 @@ Public Class 回信
             mailW.Headers.Add("To", Hfrom.Text)
             mailW.Headers.Add("Subject", Htitle.Text)
             mailW.Headers.Add("X-Mailer", "TKMP Version 2.0.0")
-            Dim ath As AuthLogin = New AuthLogin(SMTPid2, SMTPpw2)
-            Dim smtp As SmtpClient = New SmtpClient(SMTPserver2, SMTPport2, ath)
+            Dim ath As AuthLogin = New AuthLogin(SMTPid.Text, SMTPpw.Text)
+            Dim smtp As SmtpClient = New SmtpClient(SMTPserver.Text, Val(SMTPport.Text), ath)
             ' On failure the message gets no reply and SendM returns False, so the caller keeps it.
             If smtp.Connect() = False Then
                 Me.txtStatus.Text = "ＳＭＴＰ接続に失敗しました。"
