@@ -127,10 +127,10 @@ Public Class 回信
 
             ' Each placeholder value is the Base64 text of its code page 51932 bytes, not the
             ' plain text. For example, "a" becomes "YQ==".
-            Dim eMailAddress As Object = Convert.ToBase64String(System.Text.Encoding.GetEncoding(51932).GetBytes(ma))
-            Dim eSubject As Object = Convert.ToBase64String(System.Text.Encoding.GetEncoding(51932).GetBytes(sb))
-            Dim eDate As Object = Convert.ToBase64String(System.Text.Encoding.GetEncoding(51932).GetBytes(dt))
-            Dim eTime As Object = Convert.ToBase64String(System.Text.Encoding.GetEncoding(51932).GetBytes(tm))
+            Dim eMailAddress As String = Convert.ToBase64String(System.Text.Encoding.GetEncoding(51932).GetBytes(ma))
+            Dim eSubject As String = Convert.ToBase64String(System.Text.Encoding.GetEncoding(51932).GetBytes(sb))
+            Dim eDate As String = Convert.ToBase64String(System.Text.Encoding.GetEncoding(51932).GetBytes(dt))
+            Dim eTime As String = Convert.ToBase64String(System.Text.Encoding.GetEncoding(51932).GetBytes(tm))
             Dim mailW As MailWriter = New MailWriter()
             '■送信者アドレスをセット
             mailW.FromAddress = fromAddress
