@@ -182,15 +182,15 @@ Public Class 回信
     End Function
 
     Private Sub 着歴保存_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 着歴保存.Click
-        Dim t1 As String = ""
-        For Each itm1 As ListViewItem In Me.listView1.Items
-            For Each itm2 As ListViewItem.ListViewSubItem In itm1.SubItems
-                t1 += itm2.Text & ","
+        Dim csv As String = ""
+        For Each row As ListViewItem In Me.listView1.Items
+            For Each cell As ListViewItem.ListViewSubItem In row.SubItems
+                csv += cell.Text & ","
             Next
-            t1 += vbCrLf
+            csv += vbCrLf
         Next
         ' This removes the trailing comma from each row, so "a,b,\r\n" becomes "a,b\r\n".
-        t1 = t1.Replace("," & vbCrLf, vbCrLf)
+        csv = csv.Replace("," & vbCrLf, vbCrLf)
         Me.SaveFileDialog1.Title = "着歴保存"
         Me.SaveFileDialog1.Filter = "csv|*.csv"
         Me.SaveFileDialog1.DefaultExt = "csv"
@@ -198,10 +198,10 @@ Public Class 回信
             Try
                 ' The file is written as Shift_JIS, not as UTF-8.
                 Dim sjisEnc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
-                Dim dt12 As New System.IO.StreamWriter(Me.SaveFileDialog1.FileName, False, sjisEnc)
-                dt12.Write(t1)
-                dt12.Close()
-                dt12.Dispose()
+                Dim writer As New System.IO.StreamWriter(Me.SaveFileDialog1.FileName, False, sjisEnc)
+                writer.Write(csv)
+                writer.Close()
+                writer.Dispose()
                 MsgBox("保存しました")
             Catch ex As Exception
                 MsgBox("ファイル保存できませんでした。他のプロセスで開いているファイルは上書きできません。")
